@@ -873,6 +873,20 @@ Module Module1
         strRTLAudOut1Description = strConfigAudOut1Description
     End Sub
 
+    ''' <summary>
+    ''' Formats a time in microseconds as HH:MM:SS.mS, e.g. 62345000 gives 00:01:02.345.
+    ''' </summary>
+    Public Function ToHMSmS(ByVal lngMicroseconds As Long) As String
+        ts = TimeSpan.FromTicks(lngMicroseconds * 10)
+        totHrs = Int(ts.TotalHours)
+        H = Format(totHrs, "00")
+        M = Format(ts.Minutes, "00")
+        S = Format(ts.Seconds, "00")
+        mS = Format(ts.Milliseconds, "000")
+        HMSmS = H & ":" & M & ":" & S & "." & mS
+        Return HMSmS
+    End Function
+
     'Declare text print class
     Public Class TextPrint
         Inherits System.Drawing.Printing.PrintDocument

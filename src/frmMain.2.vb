@@ -7,7 +7,7 @@ Partial Public Class frmMain
     ''' LoadConfigSettings must run first: the mode, version, COM port and baud rate used below all
     ''' come from it.
     ''' </summary>
-    Private Sub MDIParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MDIParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Call LoadConfigSettings which will populate the 'strJALROTECMode' variable
         Call LoadConfigSettings()
@@ -66,8 +66,11 @@ Partial Public Class frmMain
         comPort.Parity = IO.Ports.Parity.None
         comPort.StopBits = IO.Ports.StopBits.One
         comPort.DataBits = 8
-        ' A threshold of 1 raises DataReceived as soon as any single byte arrives.
-        comPort.ReceivedBytesThreshold = 1
+        ' A threshold of 1 raises DataReceived as soon as any single byte arrives. 1 is the port's
+        ' default, and Mono implements neither the getter nor the setter, so it is only assigned
+        ' when the wanted value differs from 1.
+        Const intReceivedBytesThreshold As Integer = 1
+        If intReceivedBytesThreshold <> 1 Then comPort.ReceivedBytesThreshold = intReceivedBytesThreshold
 
         'Force the scope's Y axis to include all of the text boxes
         Call frmScopeNEW.Format_Y_axis()

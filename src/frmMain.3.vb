@@ -50,8 +50,8 @@ Partial Public Class frmMain
         objWriter.WriteLine("[PC Software Version]")
         objWriter.WriteLine("" & intRTLPCDate & "")
 
-        ' The section name includes strBBTKMode, so this header's text changes with the mode.
-        objWriter.WriteLine("[" & strBBTKMode & " ARM Firmware Version]")
+        ' The section name includes strJALROTECMode, so this header's text changes with the mode.
+        objWriter.WriteLine("[" & strJALROTECMode & " ARM Firmware Version]")
         objWriter.WriteLine("" & intRTLARMDate & "")
 
         objWriter.WriteLine("[Capture Date]")
@@ -212,7 +212,7 @@ Partial Public Class frmMain
         objWriter.WriteLine("[PC Software Version]")
         objWriter.WriteLine("" & intRTLPCDate & "")
 
-        objWriter.WriteLine("[" & strBBTKMode & " ARM Firmware Version]")
+        objWriter.WriteLine("[" & strJALROTECMode & " ARM Firmware Version]")
         objWriter.WriteLine("" & intRTLARMDate & "")
 
         objWriter.WriteLine("[Capture Date]")
@@ -411,6 +411,17 @@ Partial Public Class frmMain
         prgProgressBar.Value = 0
         prgProgressBar.Invalidate()
 
+    End Sub
+
+    ''' <summary>Locks the menus and toolbar while a long job runs.</summary>
+    Public Sub Disable_Main_Interface()
+        MenuStrip.Enabled = False
+        ToolStrip.Enabled = False
+    End Sub
+
+    Public Sub Enable_Main_Interface()
+        MenuStrip.Enabled = True
+        ToolStrip.Enabled = True
     End Sub
 
 #End Region

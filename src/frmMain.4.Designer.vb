@@ -3,7 +3,7 @@ Partial Class frmMain
 
     Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents GetSupportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents KnowWhatICanUseTheBlackBoxToolKitForToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents KnowWhatICanUseTheTelviZoForToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ActiveModuleSeperator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ActiveModuleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CRTTFTCorrectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

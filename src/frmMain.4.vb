@@ -464,7 +464,7 @@ Partial Public Class frmMain
     ''' wait cursor stays set when this handler returns; the handler does not restore them.
     ''' SerialPort.Open throws if the port is already open.
     ''' </summary>
-    Private Sub FormatJALROTECMemoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormatJALROTECMemoryToolStripMenuItem.Click
+    Private Sub FormatJALROTECMemoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormatBBTKMemoryToolStripMenuItem.Click
         If booCOMPortOrJALROTECConnected = True Then
             lblStatusBarText.Text = "Formatting JALROTEC Internal Memory"
 

@@ -221,7 +221,7 @@ Partial Public Class frmMain
 
 
         'Configure BBTK
-        If booCOMPortOrBBTKConnected = True Then
+        If booCOMPortOrJALROTECConnected = True Then
 
             'Set Port:
             'SMOO
@@ -492,7 +492,7 @@ Partial Public Class frmMain
         'Set a the port value which tells the BBTK which new
         'mic values to display
 
-        If booCOMPortOrBBTKConnected = True Then
+        If booCOMPortOrJALROTECConnected = True Then
 
             '1) set LED array to 0
             'Write port value to the port
@@ -562,7 +562,7 @@ Partial Public Class frmMain
                                                                  ByVal e As System.EventArgs) Handles BBTKMemoryDiagnosticCheckToolStripMenuItem.Click
 
         'Check that BBTK is connected
-        If booCOMPortOrBBTKConnected = True Then
+        If booCOMPortOrJALROTECConnected = True Then
 
             Dim intMemoryCheckResult As Integer
             Dim strMessageString As String
@@ -742,7 +742,7 @@ Partial Public Class frmMain
 
 
         'Check that BBTK is connected
-        If booCOMPortOrBBTKConnected = True Then
+        If booCOMPortOrJALROTECConnected = True Then
 
             strBuffer = ""
             rtbReceived.Text = ""
@@ -1008,7 +1008,7 @@ Partial Public Class frmMain
 
             ' Navigate returns before the page has loaded; the reply is read later from
             ' DocumentText.
-            wwwUpdateCheck.Navigate("http://" & strBBTKUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strBBTKSerial)
+            wwwUpdateCheck.Navigate("http://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
 
 
         Catch ex As Exception

@@ -119,7 +119,7 @@ Partial Public Class frmMain
         Dim myResults As Integer = Shell("psr.exe", AppWinStyle.NormalFocus)
     End Sub
 
-    Private Sub LabelJALROTECInputOutputLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelJALROTECInputOutputLinesToolStripMenuItem.Click
+    Private Sub LabelJALROTECInputOutputLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelBBTKInputOutputLinesToolStripMenuItem.Click
         frmLineLabels.ShowDialog()
 
 
