@@ -71,12 +71,20 @@ Partial Public Class frmMain
         ' when the wanted value differs from 1.
         Const intReceivedBytesThreshold As Integer = 1
         If intReceivedBytesThreshold <> 1 Then comPort.ReceivedBytesThreshold = intReceivedBytesThreshold
+        ' The device commands are sent only while the configured port could be opened here.
+        Try
+            comPort.Open()
+            booCOMPortOrJALROTECConnected = True
+            comPort.Close()
+        Catch ex As Exception
+        End Try
 
         'Force the scope's Y axis to include all of the text boxes
         Call frmScopeNEW.Format_Y_axis()
 
         'Enable Single Tick Mode
         tmrSTM.Enabled = True
+        tmrStartup.Enabled = True
 
     End Sub
 

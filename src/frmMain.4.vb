@@ -490,11 +490,11 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The port is opened and "X" written only when booCOMPortOrJALROTECConnected is not True.
+    ''' The port is opened and "X" written only when booCOMPortOrJALROTECConnected is True.
     ''' frmRotaryEncoder is shown in either case.
     ''' </summary>
     Private Sub Reset_JALROTEC()
-        If Not booCOMPortOrJALROTECConnected = True Then
+        If booCOMPortOrJALROTECConnected = True Then
             comPort.PortName = strCOMPort
             comPort.Open()
 

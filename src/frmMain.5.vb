@@ -812,6 +812,9 @@ Partial Public Class frmMain
 
         booAutomaticUpdateCheck = False
 
+        wwwUpdateCheck.Navigate("http://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
+        tmrUpdateCheck.Enabled = True
+
         comPort.Close()
 
     End Sub
@@ -1009,6 +1012,7 @@ Partial Public Class frmMain
             ' Navigate returns before the page has loaded; the reply is read later from
             ' DocumentText.
             wwwUpdateCheck.Navigate("http://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
+            tmrUpdateCheck.Enabled = True
 
 
         Catch ex As Exception

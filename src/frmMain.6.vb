@@ -133,7 +133,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub DigitalStimulusCaptureDSCToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DigitalStimulusCaptureDSCToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DigitalStimulusCaptureDSCToolStripMenuItem1.Click
         ' ShowDialog blocks until the dialog closes, so the buttons must be disabled before it is
         ' called. Swapping these two lines would disable them only after the module has closed.
         DisableModuleButtons("DSC")
@@ -283,7 +283,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CopyRawTTLeDataToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyRawTTLeDataToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyRawTTLeDataToClipboardToolStripMenuItem.Click
         ' Only non-empty text is copied, because Clipboard.SetText throws on an empty string.
         If frmRawData.txtRawDataTTL.Text.Length > 0 Then
             Dim strBuffer As String = frmRawData.txtRawDataTTL.Text
@@ -291,7 +291,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Click
 
 
         ' The label is repainted and DoEvents is called so "Copying to clipboard..." shows before
@@ -313,12 +313,12 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ExportRawTTLeDayaToTABFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportRawTTLeDayaToTABFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportRawTTLeDataToTABFileToolStripMenuItem.Click
         ExportRawTTLDataToTabFile()
 
     End Sub
 
-    Private Sub CopyCombinedRawDataToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyCombinedRawDataToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyCombinedRawDataToClipboardToolStripMenuItem.Click
         lblStatusBarText.Text = "Copying raw data"
         lblStatusBarText.Invalidate()
 
@@ -345,21 +345,21 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub EventGenerationPulseTrainEGPTToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EventGenerationPulseTrainEGPTToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EventGenerationPulseTrainEGPTToolStripMenuItem1.Click
         DisableModuleButtons("EGPT")
         frmEGPluseTrainTTLe.ShowDialog()
     End Sub
 
-    Private Sub EliteDigitalStimulusCaptureAndResponseDSCARToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EliteDigitalStimulusCaptureAndResponseDSCARToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliteDigitalStimulusCaptureAndResponseDSCARToolStripMenuItem.Click
         DisableModuleButtons("DSCAR")
         frmDSCARTTLe.ShowDialog()
     End Sub
 
-    Private Sub cmdDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDebug.Click
         frmGraph.Show()
     End Sub
 
-    Private Sub MBBTKToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MBBTKToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MBBTKToolStripMenuItem1.Click
         ' Opens the module modelessly and disables the buttons straight after.
         ' TEMToolStripButton_Click does the same steps in the other order.
         frmMBBTK.Show()
@@ -368,40 +368,40 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub TEMToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TEMToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TEMToolStripButton.Click
         DisableModuleButtons("DSC")
         frmMBBTK.Show()
     End Sub
 
-    Private Sub EliteEventGenerationEGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EliteEventGenerationEGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliteEventGenerationEGToolStripMenuItem.Click
         DisableModuleButtons("EG")
         frmEGTTLe.ShowDialog()
     End Sub
 
-    Private Sub DigitalStimulusResponseEchoDSREToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DigitalStimulusResponseEchoDSREToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DigitalStimulusResponseEchoDSREToolStripMenuItem1.Click
         DisableModuleButtons("DSRE")
         frmDSResponseEchoTTLe.ShowDialog()
     End Sub
 
-    Private Sub EMToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EMToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EMToolStripButton.Click
         DisableModuleButtons("DSC")
 
         frmEventMark.ShowDialog()
 
     End Sub
 
-    Private Sub EventMarkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EventMarkToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EventMarkToolStripMenuItem.Click
         DisableModuleButtons("DSC")
         frmEventMark.ShowDialog()
 
     End Sub
 
-    Private Sub EliteInputLineCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EliteInputLineCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliteInputLineCheckToolStripMenuItem.Click
         frmInputLineCheckTTLe.ShowDialog()
 
     End Sub
 
-    Private Sub EliteOutputLineCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EliteOutputLineCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliteOutputLineCheckToolStripMenuItem.Click
         frmOutputLineCheckTTLe.ShowDialog()
 
     End Sub
@@ -410,7 +410,7 @@ Partial Public Class frmMain
     ''' Stretches the progress bar to fill what the two status labels leave of the form width. The
     ''' margin is 30 when maximized and 40 otherwise.
     ''' </summary>
-    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
         If Me.WindowState = FormWindowState.Maximized Then
 
@@ -433,18 +433,18 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ExportAllRawDataToTXTFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportAllRawDataToTXTFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportAllRawDataToTXTFileToolStripMenuItem.Click
         frmRawData.Export_Raw_Data_From_Sheets()
 
 
     End Sub
 
-    Private Sub AutomaticallySetOptoThresholdsASOTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AutomaticallySetOptoThresholdsASOTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutomaticallySetOptoThresholdsASOTToolStripMenuItem.Click
         frmAutoAdjustOptos.ShowDialog()
 
     End Sub
 
-    Private Sub CheckSerialSpeedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckSerialSpeedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckSerialSpeedToolStripMenuItem.Click
 
 
         ' The port is opened only when a port or device is flagged as connected. The name is taken
@@ -471,7 +471,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub tmrVCOMLatencyCheck_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tmrVCOMLatencyCheck_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrVCOMLatencyCheck.Tick
 
 
         ' A result is shown only once more than one character has arrived, so ticks before the
@@ -494,10 +494,69 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub TestVisualStimulusRTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TestVisualStimulusRTToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TestVisualStimulusRTToolStripMenuItem.Click
         frmTestKeyRT.Show()
 
 
+    End Sub
+
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
+        OpenRTLFile()
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
+        SaveAsRTLFile()
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolBarToolStripMenuItem.Click
+        ToolStrip.Visible = ToolBarToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarToolStripMenuItem.Click
+        StatusStrip.Visible = StatusBarToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeToolStripMenuItem.Click
+        LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileVerticalToolStripMenuItem.Click
+        LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TileHorizontalToolStripMenuItem.Click
+        LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
+    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllToolStripMenuItem.Click
+        For Each frmChild As Form In MdiChildren
+            frmChild.Close()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The device's replies arrive on a thread of the port; SetText hands them to the UI thread, where strBuffer
+    ''' and rtbReceived collect them for the timers that wait for a reply.
+    ''' </summary>
+    Private Sub comPort_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs) Handles comPort.DataReceived
+        SetText(comPort.ReadExisting())
+    End Sub
+
+    Private Sub SetText(ByVal [text] As String)
+        If rtbReceived.InvokeRequired Then
+            Me.Invoke(New SetTextCallback(AddressOf SetText), [text])
+        Else
+            strBuffer &= [text]
+            rtbReceived.AppendText([text])
+        End If
     End Sub
 
 End Class

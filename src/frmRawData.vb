@@ -160,8 +160,8 @@ Public Class frmRawData
             strAllLines.Add(strLine)
         Next
         lngEventsLoaded = strAllLines.Count
-        txtRawData.Text = String.Join(vbCrLf, strRawData, 1, intLineCounter)
-        txtRawDataTTL.Text = String.Join(vbCrLf, strRawDataTTLe, 1, intLineCounterTTLe)
+        txtRawData.Text = String.Join(vbCrLf, strRawData, 1, CInt(intLineCounter))
+        txtRawDataTTL.Text = String.Join(vbCrLf, strRawDataTTLe, 1, CInt(intLineCounterTTLe))
         frmMain.txtSourceRawData.Text = String.Join(vbCrLf, strAllLines)
 
         FillSheet(sprRawData, strRawData, intLineCounter, 20)
