@@ -17,12 +17,11 @@ Public Class frmRawData
     Public Sub New()
         fpRawData = New FpSpread With {.Dock = DockStyle.Fill}
         fpRawDataTTL = New FpSpread With {.Dock = DockStyle.Bottom, .Height = 150}
-        txtRawData = New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Left, .Width = 200, .ReadOnly = True, .MaxLength = 0}
-        txtRawDataTTL = New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Left, .Width = 160, .ReadOnly = True, .MaxLength = 0}
+        txtRawData = New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Left, .Width = 200, .ReadOnly = True, .MaxLength = 0, .WordWrap = False}
+        txtRawDataTTL = New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Left, .Width = 160, .ReadOnly = True, .MaxLength = 0, .WordWrap = False}
         Controls.AddRange(New Control() {fpRawData, fpRawDataTTL, txtRawDataTTL, txtRawData})
-        sprRawData.ColumnCount = 24
-        sprRawDataTTL.ColumnCount = 20
         Text = "Raw Data"
+        Show_Interface_For_JALROTEC_Type()
     End Sub
 
     Friend ReadOnly Property sprRawData As SheetView
@@ -64,16 +63,15 @@ Public Class frmRawData
         Dim intData As Integer = Array.IndexOf(strLines, "[Data]")
         If intData < 0 Then intData = strLines.Length
         If intNotes < 0 Then intNotes = intData
-        Dim intHeaderEnd As Integer = Math.Max(intNotes - 40, 0)
 
         ' Header sections: a [Name] line, then its value.
         Dim Section = Function(strName As String) As String
-                          Dim intAt As Integer = Array.IndexOf(strLines, strName, 0, intHeaderEnd)
+                          Dim intAt As Integer = Array.IndexOf(strLines, strName, 0, intNotes)
                           If intAt < 0 OrElse intAt + 1 >= strLines.Length Then Return Nothing
                           Return strLines(intAt + 1)
                       End Function
         intRTLPCDate = Val(Section("[PC Software Version]"))
-        Dim intARM As Integer = Array.FindIndex(strLines, 0, intHeaderEnd, Function(l) l.StartsWith("[") AndAlso l.EndsWith("ARM Firmware Version]"))
+        Dim intARM As Integer = Array.FindIndex(strLines, 0, intNotes, Function(l) l.StartsWith("[") AndAlso l.EndsWith("ARM Firmware Version]"))
         If intARM >= 0 Then
             If strLines(intARM).EndsWith(ARMSectionSuffix) Then
                 strLastFileJALROTECMode = strLines(intARM).Substring(1, strLines(intARM).Length - ARMSectionSuffix.Length - 1)

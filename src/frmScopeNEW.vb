@@ -39,6 +39,7 @@ Public Class frmScopeNEW
         Next
         Text = "Scope"
         Reset_X_Range()
+        Format_Y_axis()
     End Sub
 
     Friend ReadOnly Property yAxis As NationalInstruments.UI.YAxis
