@@ -74,4 +74,17 @@ End Module
 
 <CollectionDefinition("GarmeNia", DisableParallelization:=True)>
 Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramWindows)
+End Class
+
+''' <summary>
+''' Disposes the windows on the test thread after the last test: left to the finalizers, Mono's
+''' double buffers fail once X is gone and the test run ends in an error.
+''' </summary>
+Public Class ProgramWindows
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MyProject.Forms.frmMain.Dispose()
+    End Sub
 End Class
