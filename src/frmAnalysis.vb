@@ -98,6 +98,7 @@ Public Class frmAnalysis
     Public Sub OptoCorrection()
         If dblOn(1) Is Nothing Then Exit Sub
         Dim booBlocked() As Boolean = {False, booRTLOpto1CorrectionOn, booRTLOpto2CorrectionOn, booRTLOpto3CorrectionOn, booRTLOpto4CorrectionOn}
+        Dim booMerged As Boolean = False
         For intLine As Integer = 1 To 36
             Dim strLabel As String = strScopeLineLabelConfig(intLine)
             If Not strLabel Like "Opto [1-4]" OrElse Not booBlocked(Val(Mid(strLabel, 6))) Then Continue For
@@ -106,12 +107,14 @@ Public Class frmAnalysis
                 If dblOn(intLine)(intEvent) - dblOff(intLine)(intEvent - 1) < intOptoBlockingCorrection Then
                     dblOn(intLine).RemoveAt(intEvent)
                     dblOff(intLine).RemoveAt(intEvent - 1)
+                    booMerged = True
                 Else
                     intEvent += 1
                 End If
             Loop
         Next
-        WriteEvents()
+        ' Analyze has already written the sheet; it is rewritten only when events were merged.
+        If booMerged Then WriteEvents()
     End Sub
 
 End Class
