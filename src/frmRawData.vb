@@ -36,13 +36,15 @@ Public Class frmRawData
         End Get
     End Property
 
-    ''' <summary>Sets the sheets' headers from the scope line labels; the TTLe lines show only in BBTKv2ELITE mode.</summary>
+    ''' <summary>Sets the sheets' headers from the scope line labels; the TTLe lines and their menu items show only in BBTKv2ELITE mode.</summary>
     Public Sub Show_Interface_For_JALROTEC_Type()
         SetHeaders(sprRawData, 1, 20)
         SetHeaders(sprRawDataTTL, 21, 16)
         Dim booElite As Boolean = (strJALROTECMode = "BBTKv2ELITE")
         fpRawDataTTL.Visible = booElite
         txtRawDataTTL.Visible = booElite
+        frmMain.ExportRawTTLeDataToTABFileToolStripMenuItem.Enabled = booElite
+        frmMain.CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Enabled = booElite
     End Sub
 
     Private Sub SetHeaders(ByVal sheet As SheetView, ByVal intFirstLine As Integer, ByVal intLines As Integer)

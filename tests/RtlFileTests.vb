@@ -32,10 +32,14 @@ Public Class RtlFileTests
             Assert.Equal(1, RawData.sprRawDataTTL.RowCount)
             Assert.Equal("TTLe in 8", RawData.sprRawDataTTL.ColumnHeader.Cells(0, 0).Text)
             Assert.Equal("2.000", RawData.sprRawDataTTL.Cells(0, 17).Text)
+            Assert.True(MainForm().ExportRawTTLeDataToTABFileToolStripMenuItem.Enabled)
+            Assert.True(MainForm().CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Enabled)
         Finally
             MainForm().NewOrClose()
         End Try
         Assert.Equal("BBTKv2PRO", strJALROTECMode)
+        Assert.False(MainForm().ExportRawTTLeDataToTABFileToolStripMenuItem.Enabled)
+        Assert.False(MainForm().CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Enabled)
     End Sub
 
     <Fact>
