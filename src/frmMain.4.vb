@@ -88,6 +88,8 @@ Partial Public Class frmMain
         frmScopeNEW.Format_Y_axis()
 
         txtSourceRawData.Text = ""
+        frmRawData.txtRawData.Text = ""
+        frmRawData.txtRawDataTTL.Text = ""
 
         strShortRTLFilename = ""
         strRTLFilename = ""

@@ -40,6 +40,8 @@ Public Class RtlFileTests
         Assert.Equal("BBTKv2PRO", strJALROTECMode)
         Assert.False(MainForm().ExportRawTTLeDataToTABFileToolStripMenuItem.Enabled)
         Assert.False(MainForm().CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Enabled)
+        Assert.Equal("", RawData.txtRawData.Text)
+        Assert.Equal("", RawData.txtRawDataTTL.Text)
     End Sub
 
     <Fact>
