@@ -812,7 +812,7 @@ Partial Public Class frmMain
 
         booAutomaticUpdateCheck = False
 
-        wwwUpdateCheck.Navigate("http://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
+        wwwUpdateCheck.Navigate("https://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
         tmrUpdateCheck.Enabled = True
 
         comPort.Close()
@@ -891,9 +891,8 @@ Partial Public Class frmMain
 
                 intARMServerVersion = CInt(strArray(1)) 'ARM version
 
-                ' This compares the server's firmware field with 99999999, the same value used
-                ' when the box gave no version.
-                If intARMServerVersion = 99999999 Then
+                ' 99999999 is the local value used when the box gave no version.
+                If intARMDate = 99999999 Then
                     'Cannot determine your ARM (BBTK firmware) version
                     strUpdateMessage = strUpdateMessage & "Cannot determine your current version of the BBTK firmware." & vbCrLf & vbCrLf
                 Else
@@ -927,40 +926,44 @@ Partial Public Class frmMain
         'Send ARM version
         'Send PC version
 
-        strUpdateMessage = strUpdateMessage & strServerPushMessage & vbCrLf & vbCrLf
+        ' Only a reply that has arrived is reported; a tick that is still waiting goes on to the
+        ' error and timeout checks alone.
+        If InStrRev(strHTML, "EDAT;", -1, CompareMethod.Binary) <> 0 Then
+            strUpdateMessage = strUpdateMessage & strServerPushMessage & vbCrLf & vbCrLf
 
-        ' Any component that differs from the server, newer or older, raises intUpdateCount and
-        ' leads to this dialog; No and Cancel do nothing.
-        If intUpdateCount > 0 Then
-            'Updates available
+            ' Any component that differs from the server, newer or older, raises intUpdateCount and
+            ' leads to this dialog; No and Cancel do nothing.
+            If intUpdateCount > 0 Then
+                'Updates available
 
-            Dim result As DialogResult
+                Dim result As DialogResult
 
 
-            result = MessageBox.Show("Updates are available for your Black Box ToolKit." & vbCrLf & vbCrLf & strUpdateMessage & "Would you like to update?", _
+                result = MessageBox.Show("Updates are available for your Black Box ToolKit." & vbCrLf & vbCrLf & strUpdateMessage & "Would you like to update?", _
+                                                         "BBTK Automatic Update Service", _
+                                                         MessageBoxButtons.YesNoCancel, _
+                                                         MessageBoxIcon.Question)
+                ' Process.Start opens whatever the server reply names, so it is only given an address
+                ' that IsWebAddress accepts.
+                If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
+                    Process.Start("" & strServerUpdateURL)
+                End If
+
+            ElseIf booAutomaticUpdateCheck = False Then
+
+                'Updates are not available, however you should be able to check the support website if you wish
+
+                Dim result As DialogResult
+                result = MessageBox.Show("There are currently no available updates for your Black Box ToolKit." & vbCrLf & vbCrLf & strUpdateMessage & "Would you like to vist the support website anyway?", _
                                                      "BBTK Automatic Update Service", _
                                                      MessageBoxButtons.YesNoCancel, _
                                                      MessageBoxIcon.Question)
-            ' Process.Start opens whatever the server reply names, so it is only given an address
-            ' that IsWebAddress accepts.
-            If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
-                Process.Start("" & strServerUpdateURL)
+
+                If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
+                    Process.Start("" & strServerUpdateURL)
+                End If
+
             End If
-
-        ElseIf booAutomaticUpdateCheck = False Then
-
-            'Updates are not available, however you should be able to check the support website if you wish
-
-            Dim result As DialogResult
-            result = MessageBox.Show("There are currently no available updates for your Black Box ToolKit." & vbCrLf & vbCrLf & strUpdateMessage & "Would you like to vist the support website anyway?", _
-                                                 "BBTK Automatic Update Service", _
-                                                 MessageBoxButtons.YesNoCancel, _
-                                                 MessageBoxIcon.Question)
-
-            If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
-                Process.Start("" & strServerUpdateURL)
-            End If
-
         End If
 
         'Display error if something went wrong whilst communicating with the update server
@@ -1011,7 +1014,7 @@ Partial Public Class frmMain
 
             ' Navigate returns before the page has loaded; the reply is read later from
             ' DocumentText.
-            wwwUpdateCheck.Navigate("http://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
+            wwwUpdateCheck.Navigate("https://" & strJALROTECUpdateServer & "/bbtk_update_check/update.php?pc=" & intPCDate & "&arm=" & intARMDate & "&serial=" & strJALROTECSerial)
             tmrUpdateCheck.Enabled = True
 
 

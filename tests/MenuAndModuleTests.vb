@@ -53,6 +53,28 @@ Public Class MenuAndModuleTests
     End Sub
 
     <Fact>
+    Public Sub UpdateCheck_StartsFromTheMenuAndTheStartTimerAndAddsNothingWhileWaiting()
+        Dim frm As frmMain = MainForm()
+        frm.CheckForUpdatesToolStripMenuItem.PerformClick()
+        Assert.True(frm.tmrUpdateCheck.Enabled)
+
+        ' The startup check's ticks, which open no dialog before the timeout at 16 waiting ticks.
+        frm.tmrUpdateCheck.Interval = 20
+        frm.tmrStartup.Interval = 1
+        frm.tmrStartup.Enabled = True
+        Try
+            Wait(150)
+        Finally
+            frm.tmrUpdateCheck.Enabled = False
+            frm.tmrUpdateCheck.Interval = 2000
+            frm.tmrStartup.Interval = 60000
+        End Try
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Assert.InRange(CInt(GetType(frmMain).GetField("intUpdateServerWaitCount", flags).GetValue(frm)), 2, 15)
+        Assert.Equal("", GetType(frmMain).GetField("strUpdateMessage", flags).GetValue(frm))
+    End Sub
+
+    <Fact>
     Public Sub FileSectionData_FindsTheLineAfterASectionOfTheCachedFile()
         Dim strPath As String = Path.GetTempFileName()
         File.WriteAllLines(strPath, {"[Port]", "COM3", "[Baud]", "19200", "[Last]"})
