@@ -323,11 +323,12 @@ Partial Public Class frmMain
         lblStatusBarText.Invalidate()
 
         ' If the TTL raw-data box has text, the copy comes from txtSourceRawData. Otherwise the
-        ' plain raw-data box is copied.
+        ' plain raw-data box is copied. Clipboard.SetText throws on an empty string, so empty text
+        ' copies nothing.
         If frmRawData.txtRawDataTTL.TextLength > 0 Then
             Dim strBuffer As String = txtSourceRawData.Text
             Application.DoEvents()
-            Clipboard.SetText(strBuffer, TextDataFormat.Text)
+            If strBuffer.Length > 0 Then Clipboard.SetText(strBuffer, TextDataFormat.Text)
             Application.DoEvents()
 
             lblStatusBarText.Text = "Ready"
@@ -337,7 +338,7 @@ Partial Public Class frmMain
         Else
             Dim strBuffer As String = frmRawData.txtRawData.Text
             Application.DoEvents()
-            Clipboard.SetText(strBuffer, TextDataFormat.Text)
+            If strBuffer.Length > 0 Then Clipboard.SetText(strBuffer, TextDataFormat.Text)
             Application.DoEvents()
             lblStatusBarText.Text = "Ready"
             lblStatusBarText.Invalidate()

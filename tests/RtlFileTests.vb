@@ -42,6 +42,7 @@ Public Class RtlFileTests
         Assert.False(MainForm().CopyRawTTLeSpreadsheetToClipboardToolStripMenuItem.Enabled)
         Assert.Equal("", RawData.txtRawData.Text)
         Assert.Equal("", RawData.txtRawDataTTL.Text)
+        MainForm().CopyCombinedRawDataToClipboardToolStripMenuItem.PerformClick()
     End Sub
 
     <Fact>
