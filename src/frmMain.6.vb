@@ -450,9 +450,11 @@ Partial Public Class frmMain
 
         ' The port is opened only when a port or device is flagged as connected. The name is taken
         ' from strCOMPort on every check, so a changed port setting applies to the next check.
+        ' A check that got no reply, or whose write threw, left the port open, so it is closed first.
         If booCOMPortOrJALROTECConnected = True Then
 
 
+            comPort.Close()
             comPort.PortName = strCOMPort
             comPort.Open()
             ' The command ends with a line feed. The wait gives the device time to act on it
@@ -488,8 +490,7 @@ Partial Public Class frmMain
             Wait(500)
             comPort.Write("X")
             Wait(500)
-            ' The port is closed only here. comPort.Open throws if the port is already open, so a
-            ' second check cannot start until a reply has been shown and this line has run.
+            ' The port is closed here once a reply has been shown, or by the next check.
             comPort.Close()
         End If
 
