@@ -301,25 +301,30 @@ Module Module1
         ' A missing file makes this constructor throw, leaving the cache and intFileLineCount as
         ' they were.
         Dim objReader As New System.IO.StreamReader(strFileName)
-        Dim strFileContents As String
-        ' Lines are stored from index 1 and index 0 is never used. With the trailing Nothing entry
-        ' the file can hold at most 999 lines before the index passes the array bound of 1000.
-        ' Entries left from a longer earlier file stay in the array but fall outside the search
-        ' range.
-        intFileLineCount = 0
-        strFileContents = objReader.ReadLine
-        intFileLineCount = intFileLineCount + 1
-        strFileCache(intFileLineCount) = strFileContents
-        ' ReadLine returns Nothing at end of file and that Nothing is stored too, so
-        ' intFileLineCount is one more than the number of lines: a 3 line file fills entries 1 to
-        ' 3 with Nothing at 4, and an empty file gives a count of 1.
-        Do Until strFileContents Is Nothing
+        ' The reader is closed in Finally, so a read error or a file too long for the cache does
+        ' not leave the file open.
+        Try
+            Dim strFileContents As String
+            ' Lines are stored from index 1 and index 0 is never used. With the trailing Nothing entry
+            ' the file can hold at most 999 lines before the index passes the array bound of 1000.
+            ' Entries left from a longer earlier file stay in the array but fall outside the search
+            ' range.
+            intFileLineCount = 0
             strFileContents = objReader.ReadLine
             intFileLineCount = intFileLineCount + 1
             strFileCache(intFileLineCount) = strFileContents
-        Loop
-        objReader.Close()
-        objReader.Dispose()
+            ' ReadLine returns Nothing at end of file and that Nothing is stored too, so
+            ' intFileLineCount is one more than the number of lines: a 3 line file fills entries 1 to
+            ' 3 with Nothing at 4, and an empty file gives a count of 1.
+            Do Until strFileContents Is Nothing
+                strFileContents = objReader.ReadLine
+                intFileLineCount = intFileLineCount + 1
+                strFileCache(intFileLineCount) = strFileContents
+            Loop
+        Finally
+            objReader.Close()
+            objReader.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -980,10 +985,11 @@ Module Module1
             Dim strgStringFormat As New StringFormat(StringFormatFlags.LineLimit)
 
             ' MeasureString gets the same width, height and format as DrawString, so the character
-            ' count matches what appears on the page.
-            ev.Graphics.MeasureString(Mid(strText, UpgradeZeros(intCurrentChar)), Font, New SizeF(intTotalWidth, intTotalHeight), strgStringFormat, intCharsPrinted, intLinesPrinted)
+            ' count matches what appears on the page. intCurrentChar counts the characters already
+            ' printed, and Mid starts at 1, so the page starts at intCurrentChar + 1.
+            ev.Graphics.MeasureString(Mid(strText, intCurrentChar + 1), Font, New SizeF(intTotalWidth, intTotalHeight), strgStringFormat, intCharsPrinted, intLinesPrinted)
 
-            ev.Graphics.DrawString(Mid(strText, UpgradeZeros(intCurrentChar)), Font, Brushes.Black, strAreaToPrintInLines, strgStringFormat)
+            ev.Graphics.DrawString(Mid(strText, intCurrentChar + 1), Font, Brushes.Black, strAreaToPrintInLines, strgStringFormat)
 
             intCurrentChar += intCharsPrinted
 
