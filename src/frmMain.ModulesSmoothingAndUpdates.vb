@@ -819,7 +819,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, _
+    Private Sub ToolStripLabel_Click(ByVal sender As System.Object, _
                                        ByVal e As System.EventArgs) Handles ToolStripLabel.Click
 
         frmLineLabels.ShowDialog()

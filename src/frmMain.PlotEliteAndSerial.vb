@@ -313,7 +313,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ExportRawTTLeDayaToTABFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportRawTTLeDataToTABFileToolStripMenuItem.Click
+    Private Sub ExportRawTTLeDataToTABFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportRawTTLeDataToTABFileToolStripMenuItem.Click
         ExportRawTTLDataToTabFile()
 
     End Sub

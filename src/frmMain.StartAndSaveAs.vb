@@ -7,7 +7,7 @@ Partial Public Class frmMain
     ''' LoadConfigSettings must run first: the mode, version, COM port and baud rate used below all
     ''' come from it.
     ''' </summary>
-    Private Sub MDIParent1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Call LoadConfigSettings which will populate the 'strJALROTECMode' variable
         Call LoadConfigSettings()
@@ -22,7 +22,7 @@ Partial Public Class frmMain
         frmScopeNEW.MdiParent = Me   'Scope window
         frmNotes.MdiParent = Me      'Notes window
 
-        'Override the settings loaded at the beginning of Form1.vb with those IF a UK BBTKv2 is connected
+        'Override the settings loaded above with those IF a UK BBTKv2 is connected
         If strJALROTECMode = "mBBTKv2" Then Call LoadConfigSettings_mJALROTEC()
 
         ' The mBBTKv2 override must finish before these windows are shown and the raw data
@@ -40,8 +40,6 @@ Partial Public Class frmMain
         frmNotes.Height = frmRawData.Height
         frmNotes.Left = frmRawData.Right
 
-        'If the JALROTEC version is BBTKv2ELITE then we want to enable all of the new Elite Menu Items
-        'If the JALROTEC version is BBTKv2ELITE then we want to enable all of the new Elite Menu Items
         'If the JALROTEC version is BBTKv2ELITE then we want to enable all of the new Elite Menu Items
         If strJALROTECMode = "BBTKv2ELITE" Then
             ' These Elite items are enabled only in BBTKv2ELITE mode; in other modes they keep
@@ -66,11 +64,8 @@ Partial Public Class frmMain
         comPort.Parity = IO.Ports.Parity.None
         comPort.StopBits = IO.Ports.StopBits.One
         comPort.DataBits = 8
-        ' A threshold of 1 raises DataReceived as soon as any single byte arrives. 1 is the port's
-        ' default, and Mono implements neither the getter nor the setter, so it is only assigned
-        ' when the wanted value differs from 1.
-        Const intReceivedBytesThreshold As Integer = 1
-        If intReceivedBytesThreshold <> 1 Then comPort.ReceivedBytesThreshold = intReceivedBytesThreshold
+        ' DataReceived is raised as soon as any single byte arrives: ReceivedBytesThreshold keeps its
+        ' default of 1. It is not assigned, as Mono implements neither its getter nor its setter.
         ' The device commands are sent only while the configured port could be opened here.
         Try
             comPort.Open()
