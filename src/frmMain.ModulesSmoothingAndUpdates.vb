@@ -723,15 +723,9 @@ Partial Public Class frmMain
         ' unchanged.
         If frmNotes.txtNotes.Text.Length <> 0 Then
 
-            Dim strTextToBeCopied As String
+            'copy the notes text to clipboard
 
-            'get notes text
-
-            strTextToBeCopied = frmNotes.txtNotes.Text
-
-            'copy text to clipboard
-
-            Clipboard.SetText(strTextToBeCopied, TextDataFormat.Text)
+            Clipboard.SetText(frmNotes.txtNotes.Text, TextDataFormat.Text)
 
         End If
 
@@ -946,7 +940,7 @@ Partial Public Class frmMain
                 ' Process.Start opens whatever the server reply names, so it is only given an address
                 ' that IsWebAddress accepts.
                 If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
-                    Process.Start("" & strServerUpdateURL)
+                    Process.Start(strServerUpdateURL)
                 End If
 
             ElseIf booAutomaticUpdateCheck = False Then
@@ -960,7 +954,7 @@ Partial Public Class frmMain
                                                      MessageBoxIcon.Question)
 
                 If result = DialogResult.Yes AndAlso IsWebAddress(strServerUpdateURL) Then
-                    Process.Start("" & strServerUpdateURL)
+                    Process.Start(strServerUpdateURL)
                 End If
 
             End If

@@ -185,9 +185,8 @@ Partial Public Class frmMain
         dlgSave.Filter = "Image Files (*.png)|*.png|All Files (*.*)|*.*"
 
         If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim strNewFilename As String = dlgSave.FileName
             ' The image is always written as PNG, whatever extension the user typed.
-            frmScopeNEW.ScatterGraph.ToFile(strNewFilename, NationalInstruments.UI.ImageType.Png)
+            frmScopeNEW.ScatterGraph.ToFile(dlgSave.FileName, NationalInstruments.UI.ImageType.Png)
         End If
     End Sub
 
@@ -208,9 +207,7 @@ Partial Public Class frmMain
         dlgSave.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
 
         If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim strNewFilename As String = dlgSave.FileName
-            Dim intColumn1, intRow As Integer
-            Dim intRowCount As Integer
+            Dim intColumn, intRow As Integer
             Dim strLineText, strRawLine As String
             Dim strValue As String
 
@@ -221,17 +218,15 @@ Partial Public Class frmMain
             lblStatusBarText.Invalidate()
             Application.DoEvents()
 
-            Dim fs As New IO.FileStream(strNewFilename, IO.FileMode.Create, IO.FileAccess.Write)
+            Dim fs As New IO.FileStream(dlgSave.FileName, IO.FileMode.Create, IO.FileAccess.Write)
             Dim sw As New IO.StreamWriter(fs)
-
-            intRowCount = frmRawData.sprRawData.RowCount - 2
 
             'write first row - Headings
             strRawLine = ""
-            For intColumn1 = 0 To 23
-                strValue = frmRawData.fpRawData.Sheets(0).ColumnHeader.Cells(0, intColumn1).Text
+            For intColumn = 0 To 23
+                strValue = frmRawData.fpRawData.Sheets(0).ColumnHeader.Cells(0, intColumn).Text
                 strRawLine += strValue
-                If intColumn1 < 23 Then
+                If intColumn < 23 Then
                     strRawLine += vbTab
                 Else
                 End If
@@ -247,12 +242,12 @@ Partial Public Class frmMain
                 'output each data line
 
                 strLineText = ""
-                For intColumn1 = 0 To 23
+                For intColumn = 0 To 23
                     ' Value is an Object; an empty cell comes back as Nothing, and Trim turns that
                     ' into an empty string, so empty cells export as empty fields.
-                    strValue = frmRawData.fpRawData.Sheets(0).Cells(intRow, intColumn1).Value
+                    strValue = frmRawData.fpRawData.Sheets(0).Cells(intRow, intColumn).Value
                     strLineText += Trim(strValue)
-                    If intColumn1 < 23 Then
+                    If intColumn < 23 Then
                         strLineText += vbTab
                     Else
                     End If
@@ -286,9 +281,7 @@ Partial Public Class frmMain
         dlgSave.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
 
         If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim strNewFilename As String = dlgSave.FileName
-            Dim intColumn1, intRow As Integer
-            Dim intRowCount As Integer
+            Dim intColumn, intRow As Integer
             Dim strLineText, strRawLine As String
             Dim strValue As String
 
@@ -296,17 +289,15 @@ Partial Public Class frmMain
             lblStatusBarText.Invalidate()
             Application.DoEvents()
 
-            Dim fs As New IO.FileStream(strNewFilename, IO.FileMode.Create, IO.FileAccess.Write)
+            Dim fs As New IO.FileStream(dlgSave.FileName, IO.FileMode.Create, IO.FileAccess.Write)
             Dim sw As New IO.StreamWriter(fs)
-
-            intRowCount = frmRawData.sprRawDataTTL.RowCount - 2
 
             'write first row - Headings
             strRawLine = ""
-            For intColumn1 = 0 To 19
-                strValue = frmRawData.fpRawDataTTL.Sheets(0).ColumnHeader.Cells(0, intColumn1).Text
+            For intColumn = 0 To 19
+                strValue = frmRawData.fpRawDataTTL.Sheets(0).ColumnHeader.Cells(0, intColumn).Text
                 strRawLine += strValue
-                If intColumn1 < 19 Then
+                If intColumn < 19 Then
                     strRawLine += vbTab
                 Else
                 End If
@@ -318,10 +309,10 @@ Partial Public Class frmMain
                 'output each data line
 
                 strLineText = ""
-                For intColumn1 = 0 To 19
-                    strValue = frmRawData.fpRawDataTTL.Sheets(0).Cells(intRow, intColumn1).Value
+                For intColumn = 0 To 19
+                    strValue = frmRawData.fpRawDataTTL.Sheets(0).Cells(intRow, intColumn).Value
                     strLineText += Trim(strValue)
-                    If intColumn1 < 19 Then
+                    If intColumn < 19 Then
                         strLineText += vbTab
                     Else
                     End If
@@ -353,9 +344,7 @@ Partial Public Class frmMain
         dlgSave.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
 
         If dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            Dim strNewFilename As String = dlgSave.FileName
-            Dim intColumn1, intRow As Integer
-            Dim intRowCount As Integer
+            Dim intColumn, intRow As Integer
             Dim strLineText, strRawLine As String
             Dim strValue As String
 
@@ -363,17 +352,15 @@ Partial Public Class frmMain
             lblStatusBarText.Invalidate()
             Application.DoEvents()
 
-            Dim fs As New IO.FileStream(strNewFilename, IO.FileMode.Create, IO.FileAccess.Write)
+            Dim fs As New IO.FileStream(dlgSave.FileName, IO.FileMode.Create, IO.FileAccess.Write)
             Dim sw As New IO.StreamWriter(fs)
-
-            intRowCount = frmAnalysis.sprLineByLine.RowCount - 2
 
             'write first row - Headings
             strRawLine = ""
-            For intColumn1 = 0 To 107
-                strValue = frmAnalysis.fpLineByLine.Sheets(0).ColumnHeader.Cells(0, intColumn1).Text
+            For intColumn = 0 To 107
+                strValue = frmAnalysis.fpLineByLine.Sheets(0).ColumnHeader.Cells(0, intColumn).Text
                 strRawLine += strValue
-                If intColumn1 < 107 Then
+                If intColumn < 107 Then
                     strRawLine += vbTab
                 Else
                 End If
@@ -385,10 +372,10 @@ Partial Public Class frmMain
                 'output each data line
 
                 strLineText = ""
-                For intColumn1 = 0 To 107
-                    strValue = frmAnalysis.fpLineByLine.Sheets(0).Cells(intRow, intColumn1).Value
+                For intColumn = 0 To 107
+                    strValue = frmAnalysis.fpLineByLine.Sheets(0).Cells(intRow, intColumn).Value
                     strLineText += Trim(strValue)
-                    If intColumn1 < 107 Then
+                    If intColumn < 107 Then
                         strLineText += vbTab
                     Else
                     End If

@@ -116,7 +116,7 @@ Partial Public Class frmMain
 
     Private Sub PSRToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PSRToolStripMenuItem.Click
         ' Shell starts psr.exe without waiting for it to exit and returns its process ID.
-        Dim myResults As Integer = Shell("psr.exe", AppWinStyle.NormalFocus)
+        Shell("psr.exe", AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub LabelJALROTECInputOutputLinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelBBTKInputOutputLinesToolStripMenuItem.Click
@@ -286,8 +286,7 @@ Partial Public Class frmMain
     Private Sub CopyRawTTLeDataToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyRawTTLeDataToClipboardToolStripMenuItem.Click
         ' Only non-empty text is copied, because Clipboard.SetText throws on an empty string.
         If frmRawData.txtRawDataTTL.Text.Length > 0 Then
-            Dim strBuffer As String = frmRawData.txtRawDataTTL.Text
-            Clipboard.SetText(strBuffer, TextDataFormat.Text)
+            Clipboard.SetText(frmRawData.txtRawDataTTL.Text, TextDataFormat.Text)
         End If
     End Sub
 
@@ -326,9 +325,9 @@ Partial Public Class frmMain
         ' plain raw-data box is copied. Clipboard.SetText throws on an empty string, so empty text
         ' copies nothing.
         If frmRawData.txtRawDataTTL.TextLength > 0 Then
-            Dim strBuffer As String = txtSourceRawData.Text
+            Dim strCopyText As String = txtSourceRawData.Text
             Application.DoEvents()
-            If strBuffer.Length > 0 Then Clipboard.SetText(strBuffer, TextDataFormat.Text)
+            If strCopyText.Length > 0 Then Clipboard.SetText(strCopyText, TextDataFormat.Text)
             Application.DoEvents()
 
             lblStatusBarText.Text = "Ready"
@@ -336,9 +335,9 @@ Partial Public Class frmMain
             Me.Cursor = Cursors.Default
 
         Else
-            Dim strBuffer As String = frmRawData.txtRawData.Text
+            Dim strCopyText As String = frmRawData.txtRawData.Text
             Application.DoEvents()
-            If strBuffer.Length > 0 Then Clipboard.SetText(strBuffer, TextDataFormat.Text)
+            If strCopyText.Length > 0 Then Clipboard.SetText(strCopyText, TextDataFormat.Text)
             Application.DoEvents()
             lblStatusBarText.Text = "Ready"
             lblStatusBarText.Invalidate()
@@ -486,7 +485,7 @@ Partial Public Class frmMain
             tmrVCOMLatencyCheck.Enabled = False
 
 
-            MsgBox("" & strBuffer, MsgBoxStyle.Information, "VCOM Latency Speed")
+            MsgBox(strBuffer, MsgBoxStyle.Information, "VCOM Latency Speed")
             Wait(500)
             comPort.Write("X")
             Wait(500)

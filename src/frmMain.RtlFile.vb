@@ -24,8 +24,7 @@ Partial Public Class frmMain
 #Region "RTL Subroutines"
 
     Sub SaveRTLFile()
-        Dim FILE_NAME As String
-        Dim intLouper As Integer
+        Dim intLoopCounter As Integer
         Dim objWriter As System.IO.StreamWriter
 
         ' An empty filename diverts to SaveAsRTLFile and returns, so this method never picks a
@@ -37,10 +36,8 @@ Partial Public Class frmMain
 
         ' The stream below opens with FileMode.Create, so an existing file at this path is cut to
         ' zero length and fully rewritten, not appended to.
-        FILE_NAME = strRTLFilename
-
         ' fs = filestream
-        Dim fs = New FileStream(FILE_NAME, FileMode.Create, FileAccess.Write)
+        Dim fs = New FileStream(strRTLFilename, FileMode.Create, FileAccess.Write)
         ' our file object - pass in the filestream
         objWriter = New System.IO.StreamWriter(fs)
 
@@ -167,17 +164,17 @@ Partial Public Class frmMain
         objWriter.WriteLine("[Data]")
 
         '--- Write the raw data to the file ---
-        For intLouper = 1 To intLineCounter
+        For intLoopCounter = 1 To intLineCounter
             ' The data arrays are read from index 1, so element 0 is never saved. A zero counter
             ' writes no rows.
-            objWriter.WriteLine(strRawData(intLouper))
-        Next intLouper
+            objWriter.WriteLine(strRawData(intLoopCounter))
+        Next intLoopCounter
 
         ' TTL rows follow the main rows directly with no header between them, so the split between
         ' the two can't be seen in the file.
-        For intLouper = 1 To intLineCounterTTLe
-            objWriter.WriteLine(strRawDataTTLe(intLouper))
-        Next intLouper
+        For intLoopCounter = 1 To intLineCounterTTLe
+            objWriter.WriteLine(strRawDataTTLe(intLoopCounter))
+        Next intLoopCounter
 
         '--- Close the RTL file ---
         objWriter.Close()
@@ -190,8 +187,7 @@ Partial Public Class frmMain
     ''' Writes the same layout as SaveRTLFile but never writes the smoothing section.
     ''' </summary>
     Sub SaveRTLFile_ORIGINAL()
-        Dim FILE_NAME As String
-        Dim intLouper As Integer
+        Dim intLoopCounter As Integer
         Dim objWriter As System.IO.StreamWriter
 
         If Len(strRTLFilename) < 1 Then
@@ -199,10 +195,8 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        FILE_NAME = strRTLFilename
-
         ' fs = filestream
-        Dim fs = New FileStream(FILE_NAME, FileMode.Create, FileAccess.Write)
+        Dim fs = New FileStream(strRTLFilename, FileMode.Create, FileAccess.Write)
         ' our file object - pass in the filestream
         objWriter = New System.IO.StreamWriter(fs)
 
@@ -310,13 +304,13 @@ Partial Public Class frmMain
         objWriter.WriteLine("[Data]")
 
         '--- Write the raw data to the file ---
-        For intLouper = 1 To intLineCounter
-            objWriter.WriteLine(strRawData(intLouper))
-        Next intLouper
+        For intLoopCounter = 1 To intLineCounter
+            objWriter.WriteLine(strRawData(intLoopCounter))
+        Next intLoopCounter
 
-        For intLouper = 1 To intLineCounterTTLe
-            objWriter.WriteLine(strRawDataTTLe(intLouper))
-        Next intLouper
+        For intLoopCounter = 1 To intLineCounterTTLe
+            objWriter.WriteLine(strRawDataTTLe(intLoopCounter))
+        Next intLoopCounter
 
         '--- Close the RTL file ---
         objWriter.Close()

@@ -124,8 +124,7 @@ Partial Public Class frmMain
 
         ' Clipboard.SetText throws on an empty string, so an empty raw data box copies nothing.
         If frmRawData.txtRawData.Text.Length > 0 Then
-            Dim strTemp As String = frmRawData.txtRawData.Text
-            Clipboard.SetText(strTemp, TextDataFormat.Text)
+            Clipboard.SetText(frmRawData.txtRawData.Text, TextDataFormat.Text)
         End If
 
     End Sub
@@ -193,7 +192,7 @@ Partial Public Class frmMain
             ' characters) that is 5, so Right takes 5 characters, "b.rtl". Without a backslash the
             ' short name is left unchanged.
             intStartPos = InStrRev(strRTLFilename, "\")
-            If intStartPos <> 0 Then strShortRTLFilename = Microsoft.VisualBasic.Right((strRTLFilename), Len(strRTLFilename) - intStartPos)
+            If intStartPos <> 0 Then strShortRTLFilename = Microsoft.VisualBasic.Right(strRTLFilename, Len(strRTLFilename) - intStartPos)
 
             'Change the text of the menu item that allows the user to save
             SaveToolStripMenuItem.Text = "&Save " & strShortRTLFilename
