@@ -1,16 +1,5 @@
 Module Module1
 
-    '------------------------------------------------------------------------
-    'Commenting codes
-    '  '! :* Summary             ( needs to be completed)
-    '  '{!
-    '  '!} :* REMARKS   ( needs to be completed)
-    '  '+ :* Major work in progress status
-    '  '- :* minor tests!! Verification Needed
-    '  ## :* Development planning required  {video suggestions required
-    '------------------------------------------------------------------------
-
-
     '**********************************************************
     '* Define global strings for the file processing
     Public strFileSection As String

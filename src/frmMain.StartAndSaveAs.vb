@@ -204,13 +204,13 @@ Partial Public Class frmMain
             Dim FS As New FileStream(strRTLFilename, FileMode.Create, FileAccess.Write)
             SWriter = New StreamWriter(FS)
 
-            'Stage 1 - DETERMINE IF THIS IS THE CAPTURE VS PLAYBACK SOFTWARE
+            'DETERMINE IF THIS IS THE CAPTURE VS PLAYBACK SOFTWARE
 
             If SaveToolStripMenuItem.Enabled = True Then
 
                 'Current software must be CAPTURE
 
-                'Stage 6 - WRITE CONFIG AND MISC SETTINGS
+                'WRITE CONFIG AND MISC SETTINGS
 
                 ' Write Configuration and Settings.
                 SWriter.WriteLine("[PC Software Version]")
@@ -219,12 +219,12 @@ Partial Public Class frmMain
                 SWriter.WriteLine("[" & strJALROTECMode & " ARM Firmware Version]")
                 SWriter.WriteLine("" & intARMDate)
 
-                'Stage 6a - Write version control info to the RTL so each file saved can be traced back to the firmware version
+                'Write version control info to the RTL so each file saved can be traced back to the firmware version
 
                 intRTLPCDate = intPCDate
                 intRTLARMDate = intARMDate
 
-                'Stage 6b - Write capture memos from a JALROTEC session to the RTL
+                'Write capture memos from a JALROTEC session to the RTL
                 SWriter.WriteLine("[Capture Date]")
                 SWriter.WriteLine("" & strLastCaptureDate)
                 SWriter.WriteLine("[Capture Time]")
@@ -238,7 +238,7 @@ Partial Public Class frmMain
                 SWriter.WriteLine("[Soak Rate]")
                 SWriter.WriteLine("" & dblLastSoakRate)
 
-                'Stage 6c - Write threshold settings/calibration to RTL
+                'Write threshold settings/calibration to RTL
                 SWriter.WriteLine("[Audio In 1 Threshold]")
                 SWriter.WriteLine("" & intSTMAudioIn1)
                 SWriter.WriteLine("[Audio In 2 Threshold]")
@@ -274,7 +274,7 @@ Partial Public Class frmMain
                     SWriter.WriteLine("" & booRTLAudio2CorrectionOn)
                 End If
 
-                'Stage 7 - WRITE LABELS
+                'WRITE LABELS
                 ' Write lines' descriptions
 
                 For intLabel As Integer = 0 To 19
@@ -332,7 +332,7 @@ Partial Public Class frmMain
 
                 'Current software must be PLAYBACK
 
-                'Stage 6 - WRITE CONFIG AND MISC SETTINGS
+                'WRITE CONFIG AND MISC SETTINGS
 
                 ' Write Configuration and Settings.
                 SWriter.WriteLine("[PC Software Version]")
@@ -345,7 +345,7 @@ Partial Public Class frmMain
                 End If
                 SWriter.WriteLine("" & intRTLARMDate)
 
-                'Stage 6b - Write capture memos from a JALROTEC session to the RTL
+                'Write capture memos from a JALROTEC session to the RTL
                 SWriter.WriteLine("[Capture Date]")
                 SWriter.WriteLine("" & strLastCaptureDate)
                 SWriter.WriteLine("[Capture Time]")
@@ -359,7 +359,7 @@ Partial Public Class frmMain
                 SWriter.WriteLine("[Soak Rate]")
                 SWriter.WriteLine("" & dblLastSoakRate)
 
-                'Stage 6c - Write threshold settings/calibration to RTL
+                'Write threshold settings/calibration to RTL
                 SWriter.WriteLine("[Audio In 1 Threshold]")
                 SWriter.WriteLine("" & intRTLSTMAudioIn1)
                 SWriter.WriteLine("[Audio In 2 Threshold]")
@@ -395,7 +395,7 @@ Partial Public Class frmMain
                     SWriter.WriteLine("" & booRTLAudio2CorrectionOn)
                 End If
 
-                'Stage 7 - WRITE LABELS
+                'WRITE LABELS
                 ' Write lines' descriptions
 
                 For intLabel As Integer = 0 To 19
@@ -447,14 +447,14 @@ Partial Public Class frmMain
 
             End If
 
-            'Stage 8 - WRITE NOTES
+            'WRITE NOTES
             SWriter.WriteLine("[Notes]")
             ' Notes are written as typed, so multi-line notes span several lines between [Notes]
             ' and [Data].
             SWriter.WriteLine("" & frmNotes.txtNotes.Text)
 
 
-            'Stage 9 - WRITE RAW DATA
+            'WRITE RAW DATA
 
             'Then show the [Data] string
             SWriter.WriteLine("[Data]")

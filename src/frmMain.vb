@@ -47,33 +47,13 @@ Partial Public Class frmMain
     Friend WithEvents tmrVCOMLatencyCheck As System.Windows.Forms.Timer
     Friend WithEvents TestVisualStimulusRTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' Dim at class level makes these Private instance fields. Strings start as Nothing. VB's &amp;
-    ''' and = operators treat Nothing as "", but calling .Length or .Substring on it throws
-    ''' NullReferenceException. Strings are immutable, so each append to strBuffer builds a new
-    ''' string holding the whole text so far.
-    ''' </summary>
     Dim strBuffer As String
     Dim intBytesReceived As Integer
     Dim strHTML As String
-    ''' <summary>
-    ''' In VB.NET every name in a Dim list takes the trailing As type, so all three are Integer, not
-    ''' Object, and each starts at 0. Integer arithmetic is overflow-checked by default, so a
-    ''' counter incremented past 2,147,483,647 throws OverflowException instead of wrapping to a
-    ''' negative value.
-    ''' </summary>
     Dim intPCServerVersion, intARMServerVersion, intUpdateServerWaitCount As Integer
     Dim strUpdateMessage As String
     Dim intUpdateCount As Integer
-    ''' <summary>
-    ''' Both are String under the Dim list rule and start as Nothing.
-    ''' </summary>
     Dim strServerUpdateURL, strServerPushMessage As String
-    ''' <summary>
-    ''' All four are Integer under the Dim list rule. Converting a Double into one with CInt, or
-    ''' implicitly, rounds half to even. For example, 1025 / 2 = 512.5 becomes 512 and 1027 / 2 =
-    ''' 513.5 becomes 514. Integer division with \ truncates instead, giving 512 and 513.
-    ''' </summary>
     Dim intScreenWidth, intLabelWidth, intStatusTextWidth, intProgressBarWidth As Integer
 
 End Class
