@@ -271,7 +271,7 @@ Module Module1
     ''' </summary>
     Public Sub FileSectionData(ByVal strFileSection As String)
         Dim intLoopCounter As Integer
-        Dim booSectionFoundNotFound As Boolean
+        Dim booSectionFound As Boolean
 
         strFileData = ""
 
@@ -280,7 +280,7 @@ Module Module1
                 ' A match on the last real line returns the trailing Nothing entry, so strFileData
                 ' can be Nothing rather than empty.
                 strFileData = strFileCache(intLoopCounter + 1)
-                booSectionFoundNotFound = True
+                booSectionFound = True
                 Exit For
             End If
         Next
@@ -967,7 +967,7 @@ Module Module1
             '* Determine number of lines on a page
             intNumLinesPrinted = CInt(intTotalHeight / Font.Height)
 
-            Dim strAreaToPrintInLines As New RectangleF(intMarginL, intMarginT, intTotalWidth, intTotalHeight)
+            Dim rectAreaToPrint As New RectangleF(intMarginL, intMarginT, intTotalWidth, intTotalHeight)
             ' LineLimit stops measuring and drawing at the last whole line that fits, so
             ' intCharsPrinted counts only text actually drawn on this page and no line is split
             ' across two pages.
@@ -978,7 +978,7 @@ Module Module1
             ' printed, and Mid starts at 1, so the page starts at intCurrentChar + 1.
             ev.Graphics.MeasureString(Mid(strText, intCurrentChar + 1), Font, New SizeF(intTotalWidth, intTotalHeight), strgStringFormat, intCharsPrinted, intLinesPrinted)
 
-            ev.Graphics.DrawString(Mid(strText, intCurrentChar + 1), Font, Brushes.Black, strAreaToPrintInLines, strgStringFormat)
+            ev.Graphics.DrawString(Mid(strText, intCurrentChar + 1), Font, Brushes.Black, rectAreaToPrint, strgStringFormat)
 
             intCurrentChar += intCharsPrinted
 
