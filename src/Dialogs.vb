@@ -12,7 +12,7 @@ Public Class frmModuleWindow
 
 End Class
 
-Public Class frmRotaryEncoder
+Public Class frmSensorSensitivityManager
     Inherits Form
 
     Public Sub New()
@@ -21,7 +21,7 @@ Public Class frmRotaryEncoder
 
 End Class
 
-Public Class frmReadRotayEncoder
+Public Class frmInputLineCheck
     Inherits Form
 
     Public Sub New()
@@ -147,7 +147,7 @@ Public Class frmGraph
 
 End Class
 
-Public Class frmTestCode
+Public Class frmDSC
     Inherits frmModuleWindow
 
     Public Sub New()
@@ -156,7 +156,7 @@ Public Class frmTestCode
 
 End Class
 
-Public Class frmDSTTestCode
+Public Class frmDSCTTLe
     Inherits frmModuleWindow
 
     Public Sub New()

@@ -47,7 +47,7 @@ Partial Public Class frmMain
                 ' The Tag is the code that ActiveModuleToolStripMenuItem_Click passes back here.
                 Me.ActiveModuleToolStripMenuItem.Tag = "DSC"
 
-                frmTestCode.Focus()
+                frmDSC.Focus()
 
             Case "EG"
 

@@ -418,9 +418,9 @@ Partial Public Class frmMain
         ' enabling.
         tmrSTM.Enabled = False
 
-        frmRotaryEncoder.ShowDialog()
+        frmSensorSensitivityManager.ShowDialog()
         ' Runs only after the modal dialog has closed.
-        frmRotaryEncoder.Focus()
+        frmSensorSensitivityManager.Focus()
     End Sub
 
     Private Sub SearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
@@ -432,7 +432,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub InputLineCheckToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InputLineCheckToolStripMenuItem.Click
-        frmReadRotayEncoder.ShowDialog()
+        frmInputLineCheck.ShowDialog()
     End Sub
 
     Private Sub tbbOutputLineCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbbOutputLineCheck.Click
@@ -444,8 +444,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub SensorThresholdManagerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SensorThresholdManagerToolStripMenuItem.Click
-        frmRotaryEncoder.ShowDialog()
-        frmRotaryEncoder.Focus()
+        frmSensorSensitivityManager.ShowDialog()
+        frmSensorSensitivityManager.Focus()
     End Sub
 
     ''' <summary>
@@ -480,7 +480,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The port is opened and "X" written only when booCOMPortOrJALROTECConnected is True.
-    ''' frmRotaryEncoder is shown in either case.
+    ''' frmSensorSensitivityManager is shown in either case.
     ''' </summary>
     Private Sub Reset_JALROTEC()
         If booCOMPortOrJALROTECConnected = True Then
@@ -492,7 +492,7 @@ Partial Public Class frmMain
             Wait(1000)
         End If
 
-        frmRotaryEncoder.ShowDialog()
+        frmSensorSensitivityManager.ShowDialog()
     End Sub
 
     Private Sub DEBUGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DEBUGToolStripMenuItem.Click
@@ -502,7 +502,7 @@ Partial Public Class frmMain
     Private Sub DigitalStimulusCaptureDSCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DigitalStimulusCaptureDSCToolStripMenuItem.Click
         DisableModuleButtons("DSC")
 
-        frmTestCode.ShowDialog()
+        frmDSC.ShowDialog()
     End Sub
 
     Private Sub EventGenerationEGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EventGenerationEGToolStripMenuItem.Click
@@ -550,7 +550,7 @@ Partial Public Class frmMain
     Private Sub DSCToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DSCToolStripButton.Click
         DisableModuleButtons("DSC")
 
-        frmTestCode.ShowDialog()
+        frmDSC.ShowDialog()
     End Sub
 
     Private Sub EGToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EGToolStripButton.Click
@@ -583,8 +583,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub STMToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles STMToolStripButton.Click
-        frmRotaryEncoder.ShowDialog()
-        frmRotaryEncoder.Focus()
+        frmSensorSensitivityManager.ShowDialog()
+        frmSensorSensitivityManager.Focus()
     End Sub
 
     Private Sub ResetToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripButton.Click

@@ -137,7 +137,7 @@ Partial Public Class frmMain
         ' ShowDialog blocks until the dialog closes, so the buttons must be disabled before it is
         ' called. Swapping these two lines would disable them only after the module has closed.
         DisableModuleButtons("DSC")
-        frmDSTTestCode.ShowDialog()
+        frmDSCTTLe.ShowDialog()
     End Sub
 
 
